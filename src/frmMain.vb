@@ -36,6 +36,7 @@ Public Class frmMain
     Private IsDirty As Boolean = False
     Private CurrentFile As String = String.Empty
     Private RecentFiles() As String = New String() {}
+    Private PrintPos As Integer = 0
 
     Private Sub frmMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Settings must be read before InitDisp, because the status texts use the font and
@@ -61,6 +62,9 @@ Public Class frmMain
             My.Settings.Size = Me.Size
             My.Settings.Location = Me.Location
         End If
+        ' Setting the list marks it for saving. Mono writes a setting that still holds its default
+        ' value as empty, which the next start would read as a list of one slot.
+        My.Settings.RecentFiles = String.Join(",", RecentFiles)
         If IsDirty = True Then
             ' OkCancel Or AbortRetryIgnore is 1 Or 2 = 3, the same value as YesNoCancel. That is
             ' why Yes, No and Cancel are the results handled. DefaultButton3 makes Cancel the
@@ -132,6 +136,20 @@ Public Class frmMain
     Private Sub btnPrint_Click(sender As Object, e As EventArgs) Handles btnPrint.Click, mniPrint.Click
         If prdPrint.ShowDialog = Windows.Forms.DialogResult.OK Then
             pdcDoc.Print()
+        End If
+    End Sub
+
+    Private Sub pdcDoc_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles pdcDoc.PrintPage
+        ' Draws as much of the rest of the text as fits in the margins, wrapped to their width, and
+        ' asks for another page until all of it is printed. PrintPos then goes back to the top.
+        Dim Rest As String = txtMain.Text.Substring(PrintPos)
+        Dim Chars, Lines As Integer
+        e.Graphics.MeasureString(Rest, txtMain.Font, e.MarginBounds.Size, StringFormat.GenericTypographic, Chars, Lines)
+        e.Graphics.DrawString(Rest, txtMain.Font, Brushes.Black, e.MarginBounds, StringFormat.GenericTypographic)
+        PrintPos += Chars
+        e.HasMorePages = PrintPos < txtMain.Text.Length
+        If Not e.HasMorePages Then
+            PrintPos = 0
         End If
     End Sub
 
@@ -423,7 +441,7 @@ Public Class frmMain
         End If
 
         Try
-            txtMain.Text = System.IO.File.ReadAllText(CurrentFile, EncLst(My.Settings.ReadEncode))
+            txtMain.Text = System.IO.File.ReadAllText(CurrentFile, EncLst(My.Settings.ReadEncode)).Replace(vbCrLf, vbLf).Replace(vbCr, vbLf)
         Catch ex As Exception
             MsgBox("ファイルの読込が失敗しました" & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "ファイル読込エラー")
             Exit Function

@@ -127,3 +127,18 @@ Partial Friend NotInheritable Class MySettings
     End Property
 End Class
 End Namespace
+Namespace My
+    
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute(),  _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute()>  _
+    Friend Module MySettingsProperty
+        
+        <Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")>  _
+        Friend ReadOnly Property Settings() As Global.ElveRix.My.MySettings
+            Get
+                Return Global.ElveRix.My.MySettings.Default
+            End Get
+        End Property
+    End Module
+End Namespace
