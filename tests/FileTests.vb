@@ -132,6 +132,14 @@ Public Class FileTests
 
     <Fact>
     Sub RecentFilesSurviveARestart()
+        ' As on a first start, nothing is saved yet and the list holds its default value.
+        Dim Saved As String = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)
+        For Each Company As String In IO.Directory.GetDirectories(Saved)
+            For Each Folder As String In IO.Directory.GetDirectories(Company, "ElveRix.Tests*")
+                IO.Directory.Delete(Folder, True)
+            Next
+        Next
+        ElveRix.My.MySettings.Default.Reload()
         Dim Main As ElveRix.frmMain = ShowMain()
         Main.Close()
         ElveRix.My.MySettings.Default.Save()
