@@ -142,10 +142,14 @@ Public Class frmMain
     Private Sub pdcDoc_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles pdcDoc.PrintPage
         ' Draws as much of the rest of the text as fits in the margins, wrapped to their width, and
         ' asks for another page until all of it is printed. PrintPos then goes back to the top.
+        ' The page is drawn in points, with the margins (in hundredths of an inch) converted to
+        ' them, because Mono sizes text on a printer page in points whatever the page unit is.
+        e.Graphics.PageUnit = GraphicsUnit.Point
+        Dim Area As New RectangleF(e.MarginBounds.X * 0.72F, e.MarginBounds.Y * 0.72F, e.MarginBounds.Width * 0.72F, e.MarginBounds.Height * 0.72F)
         Dim Rest As String = txtMain.Text.Substring(PrintPos)
         Dim Chars, Lines As Integer
-        e.Graphics.MeasureString(Rest, txtMain.Font, e.MarginBounds.Size, StringFormat.GenericTypographic, Chars, Lines)
-        e.Graphics.DrawString(Rest, txtMain.Font, Brushes.Black, e.MarginBounds, StringFormat.GenericTypographic)
+        e.Graphics.MeasureString(Rest, txtMain.Font, Area.Size, StringFormat.GenericTypographic, Chars, Lines)
+        e.Graphics.DrawString(Rest, txtMain.Font, Brushes.Black, Area, StringFormat.GenericTypographic)
         PrintPos += Chars
         e.HasMorePages = PrintPos < txtMain.Text.Length
         If Not e.HasMorePages Then
