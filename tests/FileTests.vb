@@ -131,7 +131,7 @@ Public Class FileTests
     End Sub
 
     <Fact>
-    Sub RecentFilesSurviveARestart()
+    Sub SizeAndRecentFilesSurviveARestart()
         ' As on a first start, nothing is saved yet and the list holds its default value.
         Dim Saved As String = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)
         For Each Company As String In IO.Directory.GetDirectories(Saved)
@@ -140,11 +140,18 @@ Public Class FileTests
             Next
         Next
         ElveRix.My.MySettings.Default.Reload()
-        Dim Main As ElveRix.frmMain = ShowMain()
-        Main.Close()
-        ElveRix.My.MySettings.Default.Save()
-        ElveRix.My.MySettings.Default.Reload()
-        Assert.Equal(",,,,,,,,,", ElveRix.My.MySettings.Default.RecentFiles)
+        Dim Path As String = TempFile(Encoding.ASCII.GetBytes("x"))
+        For Each Args() As String In New String()() {New String() {}, New String() {Path}}
+            Dim Main As ElveRix.frmMain = ShowMain(Args)
+            Main.Size = New Size(600, 400)
+            Main.Close()
+            ElveRix.My.MySettings.Default.Save()
+            ElveRix.My.MySettings.Default.Reload()
+        Next
+        Assert.Equal(Path & ",,,,,,,,,", ElveRix.My.MySettings.Default.RecentFiles)
+        Dim Restarted As ElveRix.frmMain = ShowMain()
+        Assert.Equal(New Size(600, 400), Restarted.Size)
+        Restarted.Dispose()
     End Sub
 
     <Fact>

@@ -6,6 +6,11 @@ Imports Microsoft.VisualBasic.ApplicationServices
 
 ''' <summary>Each test starts from the default settings.</summary>
 Public MustInherit Class UiTest
+    Shared Sub New()
+        ' An exception in an event handler fails the test instead of waiting in Mono's error dialog.
+        AddHandler Application.ThreadException, Sub(sender, e) Throw e.Exception
+    End Sub
+
     Sub New()
         ElveRix.My.MySettings.Default.Reset()
     End Sub
