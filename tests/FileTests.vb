@@ -132,14 +132,6 @@ Public Class FileTests
 
     <Fact>
     Sub SizeAndRecentFilesSurviveARestart()
-        ' As on a first start, nothing is saved yet and the list holds its default value.
-        Dim Saved As String = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)
-        For Each Company As String In IO.Directory.GetDirectories(Saved)
-            For Each Folder As String In IO.Directory.GetDirectories(Company, "ElveRix.Tests*")
-                IO.Directory.Delete(Folder, True)
-            Next
-        Next
-        ElveRix.My.MySettings.Default.Reload()
         Dim Path As String = TempFile(Encoding.ASCII.GetBytes("x"))
         For Each Args() As String In New String()() {New String() {}, New String() {Path}}
             Dim Main As ElveRix.frmMain = ShowMain(Args)

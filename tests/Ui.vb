@@ -4,15 +4,21 @@ Imports Microsoft.VisualBasic.ApplicationServices
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
-''' <summary>Each test starts from the default settings.</summary>
 Public MustInherit Class UiTest
     Shared Sub New()
         ' An exception in an event handler fails the test instead of waiting in Mono's error dialog.
         AddHandler Application.ThreadException, Sub(sender, e) Throw e.Exception
     End Sub
 
+    ''' <summary>As on a first start, no settings are saved and each holds its default value.</summary>
     Sub New()
-        ElveRix.My.MySettings.Default.Reset()
+        Dim Saved As String = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)
+        For Each Company As String In IO.Directory.GetDirectories(Saved)
+            For Each Folder As String In IO.Directory.GetDirectories(Company, "ElveRix.Tests*")
+                IO.Directory.Delete(Folder, True)
+            Next
+        Next
+        ElveRix.My.MySettings.Default.Reload()
     End Sub
 End Class
 
