@@ -90,10 +90,6 @@ Friend Module Ui
         Return Target.GetType().GetField(Name, Hidden).GetValue(Target)
     End Function
 
-    Sub SetField(Target As Object, Name As String, Value As Object)
-        Target.GetType().GetField(Name, Hidden).SetValue(Target, Value)
-    End Sub
-
     Function TempFile(Bytes() As Byte) As String
         Dim Path As String = IO.Path.GetTempFileName()
         IO.File.WriteAllBytes(Path, Bytes)
