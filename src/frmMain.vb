@@ -1,4 +1,4 @@
-Imports System.Text
+﻿Imports System.Text
 Public Class frmMain
 
     Private Enum SaveMode
@@ -181,8 +181,20 @@ Public Class frmMain
     Private Sub mniRF_Click(sender As Object, e As EventArgs)
         Dim RFitem As ToolStripItem = sender
         Dim FilePath As String = RFitem.Tag.ToString
-        ' LoadText also returns False after a read failure, which it has already reported.
-        If Not LoadText(FilePath) Then
+        If IsDirty = True Then
+            Dim Ret As MsgBoxResult = MsgBox("テキストは編集されていますが、変更を保存しますか？", MsgBoxStyle.OkCancel Or MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton3, "確認")
+            If Ret = MsgBoxResult.Yes Then
+                If Not SaveText(SaveMode.TryOverwrite) Then
+                    Exit Sub
+                End If
+            End If
+            If Ret = MsgBoxResult.Cancel Then
+                Exit Sub
+            End If
+        End If
+        ' LoadText also returns False after a read failure, which it has already reported, so
+        ' only a missing file is reported here.
+        If Not LoadText(FilePath) AndAlso Not IO.File.Exists(FilePath) Then
             MsgBox("ファイルが存在しません" & vbCrLf & FilePath, MsgBoxStyle.Exclamation, "ファイルオープンエラー")
         End If
     End Sub
@@ -300,6 +312,17 @@ Public Class frmMain
 
     Private Sub txtMain_DragDrop(sender As Object, e As DragEventArgs) Handles txtMain.DragDrop
         Dim DropData As String() = e.Data.GetData(DataFormats.FileDrop, False)
+        If IsDirty = True Then
+            Dim Ret As MsgBoxResult = MsgBox("テキストは編集されていますが、変更を保存しますか？", MsgBoxStyle.OkCancel Or MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton3, "確認")
+            If Ret = MsgBoxResult.Yes Then
+                If Not SaveText(SaveMode.TryOverwrite) Then
+                    Exit Sub
+                End If
+            End If
+            If Ret = MsgBoxResult.Cancel Then
+                Exit Sub
+            End If
+        End If
         For Each Fname As String In DropData
             If System.IO.File.Exists(Fname) Then
                 If LoadText(Fname) Then
@@ -430,6 +453,7 @@ Public Class frmMain
     ''' </summary>
     Private Function LoadText(Optional ByVal Path As String = "") As Boolean
         Dim RetValue As Boolean = False
+        Dim OldFile As String = CurrentFile
         If Path.Equals(String.Empty) Then
             If ofdOpen.ShowDialog = Windows.Forms.DialogResult.OK Then
                 CurrentFile = ofdOpen.FileName
@@ -447,6 +471,8 @@ Public Class frmMain
         Try
             txtMain.Text = System.IO.File.ReadAllText(CurrentFile, EncLst(My.Settings.ReadEncode)).Replace(vbCrLf, vbLf).Replace(vbCr, vbLf)
         Catch ex As Exception
+            ' The text is unchanged, so it keeps the name of the file it came from.
+            CurrentFile = OldFile
             MsgBox("ファイルの読込が失敗しました" & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "ファイル読込エラー")
             Exit Function
         End Try

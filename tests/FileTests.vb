@@ -30,6 +30,12 @@ Public Class FileTests
             Assert.Equal(IO.Path.GetFileName(Path) & " - ElveRix", Main.Text)
             Assert.Equal(Path, CType(Field(Main, "RecentFiles"), String())(0))
             Assert.False(Run(Main, "LoadText", "/no/such/file.txt"))
+            Dim Locked As String = TempFile(Encoding.ASCII.GetBytes("locked"))
+            Using Lock As New IO.FileStream(Locked, IO.FileMode.Open, IO.FileAccess.ReadWrite, IO.FileShare.None)
+                AnswerMessage(DialogResult.OK)
+                Assert.False(Run(Main, "LoadText", Locked))
+            End Using
+            Assert.Equal(Path, Field(Main, "CurrentFile"))
         Finally
             Main.Dispose()
         End Try
@@ -41,6 +47,11 @@ Public Class FileTests
         Dim Main As ElveRix.frmMain = ShowMain()
         Try
             Dim Data As New DataObject(DataFormats.FileDrop, New String() {"/no/such/file.txt", Path})
+            Main.txtMain.AppendText("edit")
+            AnswerMessage(DialogResult.Cancel)
+            Run(Main, "txtMain_DragDrop", Main.txtMain, New DragEventArgs(Data, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+            Assert.Equal("edit", Main.txtMain.Text)
+            AnswerMessage(DialogResult.No)
             Run(Main, "txtMain_DragDrop", Main.txtMain, New DragEventArgs(Data, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
             Assert.Equal("dropped", Main.txtMain.Text)
             Assert.Equal(IO.Path.GetFileName(Path) & " - ElveRix", Main.Text)
@@ -120,6 +131,11 @@ Public Class FileTests
             Dim Entry As ToolStripItem = Main.mniRecentFiles.DropDownItems(2)
             Assert.Equal(IO.Path.GetFileName(Path), Entry.Text)
             Assert.Equal(Path, Entry.Tag)
+            Main.txtMain.AppendText("edit")
+            AnswerMessage(DialogResult.Cancel)
+            Entry.PerformClick()
+            Assert.Equal("edit", Main.txtMain.Text)
+            AnswerMessage(DialogResult.No)
             Entry.PerformClick()
             Assert.Equal("recent", Main.txtMain.Text)
             Dim Said As Func(Of String) = AnswerMessage(DialogResult.OK)
