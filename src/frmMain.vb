@@ -1,4 +1,4 @@
-﻿Imports System.Text
+Imports System.Text
 Public Class frmMain
 
     Private Enum SaveMode
