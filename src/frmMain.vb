@@ -27,7 +27,7 @@ Public Class frmMain
     ''' The BreakCode setting indexes into this array: 0 gives CRLF, 1 gives CR and 2 gives LF.
     ''' </summary>
     Private BreakCode() As String = New String() {vbCrLf, vbCr, vbLf}
-    Private DradatiaMode As Boolean = False
+    Private CyrillicMode As Boolean = False
     ''' <summary>
     ''' PreInput holds the first Latin key of a two-key sequence that is still waiting for its
     ''' second key. It is shown in stlMode.
@@ -206,8 +206,8 @@ Public Class frmMain
     Private Sub mniMode_Click(sender As Object, e As EventArgs) Handles mniMode.Click, stlMode.DoubleClick
         ' Turning the mode off drops any pending key, so a half-typed sequence does not leak into
         ' later input.
-        DradatiaMode = Not DradatiaMode
-        If DradatiaMode = False Then
+        CyrillicMode = Not CyrillicMode
+        If CyrillicMode = False Then
             PreInput = String.Empty
             stlMode.Text = String.Empty
         End If
@@ -283,7 +283,7 @@ Public Class frmMain
     ''' key.
     ''' </summary>
     Private Sub txtMain_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtMain.KeyPress
-        If DradatiaMode Then
+        If CyrillicMode Then
             Select Case ProcInput(e.KeyChar)
                 Case CharProcMode.EraseInput
                     ' The letter has already been inserted by ProcInput, so the typed key itself
@@ -395,7 +395,7 @@ Public Class frmMain
     End Sub
 
     Private Sub SetMode()
-        If DradatiaMode = True Then
+        If CyrillicMode = True Then
             stlMode.Image = My.Resources.mode
         Else
             stlMode.Image = Nothing
