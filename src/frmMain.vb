@@ -66,10 +66,8 @@ Public Class frmMain
         ' value as empty, which the next start would read as a list of one slot.
         My.Settings.RecentFiles = String.Join(",", RecentFiles)
         If IsDirty = True Then
-            ' OkCancel Or AbortRetryIgnore is 1 Or 2 = 3, the same value as YesNoCancel. That is
-            ' why Yes, No and Cancel are the results handled. DefaultButton3 makes Cancel the
-            ' default.
-            Dim Ret As MsgBoxResult = MsgBox("テキストは編集されていますが、変更を保存しますか？", MsgBoxStyle.OkCancel Or MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton3, "確認")
+            ' DefaultButton3 makes Cancel the default.
+            Dim Ret As MsgBoxResult = MsgBox("テキストは編集されていますが、変更を保存しますか？", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton3, "確認")
             Select Case Ret
                 Case MsgBoxResult.Yes
                     ' The close is cancelled if the save dialog is dismissed or the write fails,
@@ -87,7 +85,7 @@ Public Class frmMain
 
     Private Sub btnNew_Click(sender As Object, e As EventArgs) Handles mniNew.Click, btnNew.Click
         If IsDirty = True Then
-            Dim Ret As MsgBoxResult = MsgBox("テキストは編集されていますが、変更を保存しますか？", MsgBoxStyle.OkCancel Or MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton3, "確認")
+            Dim Ret As MsgBoxResult = MsgBox("テキストは編集されていますが、変更を保存しますか？", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton3, "確認")
             If Ret = MsgBoxResult.Yes Then
                 If Not SaveText(SaveMode.TryOverwrite) Then
                     Exit Sub
@@ -107,7 +105,7 @@ Public Class frmMain
 
     Private Sub btnOpen_Click(sender As Object, e As EventArgs) Handles mniOpen.Click, btnOpen.Click
         If IsDirty = True Then
-            Dim Ret As MsgBoxResult = MsgBox("テキストは編集されていますが、変更を保存しますか？", MsgBoxStyle.OkCancel Or MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton3, "確認")
+            Dim Ret As MsgBoxResult = MsgBox("テキストは編集されていますが、変更を保存しますか？", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton3, "確認")
             If Ret = MsgBoxResult.Yes Then
                 If Not SaveText(SaveMode.TryOverwrite) Then
                     Exit Sub
@@ -182,7 +180,7 @@ Public Class frmMain
         Dim RFitem As ToolStripItem = sender
         Dim FilePath As String = RFitem.Tag.ToString
         If IsDirty = True Then
-            Dim Ret As MsgBoxResult = MsgBox("テキストは編集されていますが、変更を保存しますか？", MsgBoxStyle.OkCancel Or MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton3, "確認")
+            Dim Ret As MsgBoxResult = MsgBox("テキストは編集されていますが、変更を保存しますか？", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton3, "確認")
             If Ret = MsgBoxResult.Yes Then
                 If Not SaveText(SaveMode.TryOverwrite) Then
                     Exit Sub
@@ -313,7 +311,7 @@ Public Class frmMain
     Private Sub txtMain_DragDrop(sender As Object, e As DragEventArgs) Handles txtMain.DragDrop
         Dim DropData As String() = e.Data.GetData(DataFormats.FileDrop, False)
         If IsDirty = True Then
-            Dim Ret As MsgBoxResult = MsgBox("テキストは編集されていますが、変更を保存しますか？", MsgBoxStyle.OkCancel Or MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton3, "確認")
+            Dim Ret As MsgBoxResult = MsgBox("テキストは編集されていますが、変更を保存しますか？", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton3, "確認")
             If Ret = MsgBoxResult.Yes Then
                 If Not SaveText(SaveMode.TryOverwrite) Then
                     Exit Sub
