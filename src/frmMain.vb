@@ -384,8 +384,7 @@ Public Class frmMain
             ' Row is the 1-based line of the caret. Col is the 0-based count of characters since
             ' the last LF. With "ab" LF "cd" and the caret at 4, this shows "( 2, 1)". When the
             ' text is empty, the label keeps its previous value.
-            Dim TmpString As String = txtMain.Text.Substring(0, txtMain.SelectionStart)
-            Dim lines() As String = TmpString.Split(New String() {vbLf}, StringSplitOptions.None)
+            Dim lines() As String = txtMain.Text.Substring(0, txtMain.SelectionStart).Split(New String() {vbLf}, StringSplitOptions.None)
             Dim Row As String = lines.Count.ToString
             Dim Col As String = lines(UBound(lines)).Length.ToString
             stlCursorInfo.Text = "( " & Row & ", " & Col & ")"
@@ -450,7 +449,6 @@ Public Class frmMain
     ''' read failure.
     ''' </summary>
     Private Function LoadText(Optional ByVal Path As String = "") As Boolean
-        Dim RetValue As Boolean = False
         Dim OldFile As String = CurrentFile
         If Path.Equals(String.Empty) Then
             If ofdOpen.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -472,14 +470,13 @@ Public Class frmMain
             ' The text is unchanged, so it keeps the name of the file it came from.
             CurrentFile = OldFile
             MsgBox("ファイルの読込が失敗しました" & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "ファイル読込エラー")
-            Exit Function
+            Return False
         End Try
         UpdateRecentFiles(CurrentFile)
         ' Must come after the Text assignment above, whose TextChanged event sets IsDirty to True.
         IsDirty = False
         SetTitle()
-        RetValue = True
-        Return RetValue
+        Return True
     End Function
 
     ''' <summary>
@@ -487,12 +484,11 @@ Public Class frmMain
     ''' dialog cancel or a write failure.
     ''' </summary>
     Private Function SaveText(Sw As SaveMode) As Boolean
-        Dim RetValue As Boolean = False
         If CurrentFile.Equals(String.Empty) OrElse Sw = SaveMode.ForceSaveAs Then
             If sfdSave.ShowDialog = Windows.Forms.DialogResult.OK Then
                 CurrentFile = sfdSave.FileName
             Else
-                Return RetValue
+                Return False
             End If
         End If
 
@@ -502,13 +498,12 @@ Public Class frmMain
             IO.File.WriteAllText(CurrentFile, txtMain.Text.Replace(vbLf, BreakCode(My.Settings.BreakCode)), EncLst(My.Settings.WriteEncode))
         Catch ex As Exception
             MsgBox("ファイルの保存が失敗しました" & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "ファイル保存エラー")
-            Exit Function
+            Return False
         End Try
         UpdateRecentFiles(CurrentFile)
         IsDirty = False
         SetTitle()
-        RetValue = True
-        Return RetValue
+        Return True
     End Function
 
     ''' <summary>
@@ -542,9 +537,8 @@ Public Class frmMain
     ''' </summary>
     Private Function ProcInput(ByVal InChar As Char) As CharProcMode
         Dim RetValue As CharProcMode = CharProcMode.EraseInput
-        Dim OutChar As String
+        Dim OutChar As String = String.Empty
         Dim InStr As String = InChar.ToString
-        OutChar = String.Empty
 
         Select Case PreInput
             Case String.Empty
